@@ -37,6 +37,10 @@ Public Class FrmDataInfo
             .EditMode = DataGridViewEditMode.EditOnEnter
             .ReadOnly = True
             .ReadOnly = False
+            ' Mono's ReadOnly setter leaves the columns' and rows' own ReadOnly (set in the designer)
+            ' as they are, where .NET's clears them; they are cleared here.
+            For Each Col As DataGridViewColumn In .Columns : Col.ReadOnly = False : Next
+            For Each Row As DataGridViewRow In .Rows : Row.ReadOnly = False : Next
             .Columns(0).ReadOnly = True
             .Columns(1).ReadOnly = True
         End With

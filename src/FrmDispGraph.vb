@@ -567,7 +567,8 @@ Public Class FrmDispGraph
         ' The preview dialog's second control is taken as its toolbar, and that toolbar's first
         ' item as the built-in print button. The replacement keeps the icon but opens PrtDlg
         ' first, so a printer and page range can be chosen.
-        MyToolStrip = PrtPreview.Controls(1)
+        MyToolStrip = TryCast(PrtPreview.Controls(1), ToolStrip)
+        If MyToolStrip Is Nothing Then Exit Sub                             'ツールバーが ToolStrip でない場合（Mono）はそのまま
 
         PrintButton_Image = MyToolStrip.Items(0).Image
 

@@ -293,7 +293,8 @@ Public Class FrmFilemanage
 
         'プレビューウィンドのトップメニューから[印刷]ボタンを削除し
         ' プリンタを選択する機能のあるボタンを追加
-        MyToolStrip = CType(Me.PrtPreView.Controls(1), ToolStrip)
+        MyToolStrip = TryCast(Me.PrtPreView.Controls(1), ToolStrip)
+        If MyToolStrip Is Nothing Then Exit Sub 'ツールバーが ToolStrip でない場合（Mono）はそのまま
         MyImage = MyToolStrip.Items(0).Image
         With MyNewButton
             .DisplayStyle = ToolStripItemDisplayStyle.Image

@@ -38,7 +38,7 @@ Public Class FrmLogData
             'ログファイルの記録者を表示
             Me.TxtPerson.Text = .Person
             'ログファイルの備考を表示
-            Me.TxtComment.Lines = .Comment
+            Me.TxtComment.Lines = If(.Comment, New String() {})
         End With
         'ログデータをデータグリッドビューに表示
         Dim dset As DataSet = modData.Get_MeasureData()

@@ -806,7 +806,7 @@ EndProcess:
     ''' </summary>
     Private Sub Get_LogData_ErrorStop()
         '強制停止コマンド送信
-        Usb.Send(NAK)
+        Usb.Send(Chr(NAK))
         CommCancelFlag = True
         LogDataGetFlag = False
         Dim rcd As String
@@ -935,7 +935,7 @@ EndProcess:
         LblMakerSetupTitle.Enabled = BtnMakerSetup.Enabled
     End Sub
 
-    Private Sub BtnGetLogData_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnGetLogData_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnGetLogData.TextChanged
         Select Case BtnGetLogData.Text
             Case "取得開始"
                 BtnGetLogData.Image = My.Resources.imgStart
