@@ -134,6 +134,7 @@ Partial Class FrmMakerSetup
         Me.DgvTempCoefs.AllowUserToAddRows = False
         Me.DgvTempCoefs.AllowUserToDeleteRows = False
         Me.DgvTempCoefs.AllowUserToResizeRows = False
+        Me.DgvTempCoefs.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.DgvTempCoefs.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
         Me.DgvTempCoefs.Location = New System.Drawing.Point(385, 72)
         Me.DgvTempCoefs.Name = "DgvTempCoefs"
@@ -273,6 +274,7 @@ Partial Class FrmMakerSetup
         Me.DgvHumiCoefs.AllowUserToAddRows = False
         Me.DgvHumiCoefs.AllowUserToDeleteRows = False
         Me.DgvHumiCoefs.AllowUserToResizeRows = False
+        Me.DgvHumiCoefs.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.DgvHumiCoefs.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
         Me.DgvHumiCoefs.Location = New System.Drawing.Point(385, 72)
         Me.DgvHumiCoefs.Name = "DgvHumiCoefs"

@@ -69,10 +69,7 @@ Public Class FrmMakerSetup
             dgv.Columns.Add("ColPoint", "ポイント")
             dgv.Columns.Add("ColA", "a")
             dgv.Columns.Add("ColB", "b")
-            dgv.Columns(0).Width = 40
-            dgv.Columns(1).Width = 70
-            dgv.Columns(2).Width = 78
-            dgv.Columns(3).Width = 78
+            dgv.Columns(0).FillWeight = 50
             dgv.Columns(1).DefaultCellStyle.Format = "0.0"
             dgv.Columns(2).DefaultCellStyle.Format = "0.00000"
             dgv.Columns(3).DefaultCellStyle.Format = "0.00000"
@@ -353,6 +350,7 @@ Public Class FrmMakerSetup
         For j = 1 To MAX_POINT - 1
             dgv.Rows.Add(j, CInt(f(3 * j - 1)) / 10.0F, HexToSingle(f(3 * j)), HexToSingle(f(3 * j + 1)))
         Next
+        dgv.ClearSelection()
     End Sub
 
     Private Function HexToSingle(ByVal hex As String) As Single
