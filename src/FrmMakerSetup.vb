@@ -17,7 +17,7 @@ Public Class FrmMakerSetup
     Private ReadOnly StatusMsg() As EnumMSGID = {EnumMSGID.MSGID_NO_SAMPLE, EnumMSGID.MSGID_EXEC_SAMPLE,
         EnumMSGID.MSGID_STOP_SAMPLE, EnumMSGID.MSGID_FINISH_SAMPLE, EnumMSGID.MSGID_ERROR_COMM}
 
-    ' ポイント毎のコントロール（Loadで作成）と状態
+    ' ポイント毎のコントロール（New で作成）と状態
     Private NudStd(1, MAX_POINT) As NumericUpDown      '基準値
     Private BtnStart(1, MAX_POINT) As Button           '開始/停止
     Private LblMeas(1, MAX_POINT) As Label             '測定値

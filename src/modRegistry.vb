@@ -39,6 +39,7 @@ Module modRegistry
         Call Reg_Load_StdTemp()             '基準温度
         Call Reg_Load_Temp_LineType()       '温度 線種
         Call Reg_Load_TempSampleTime()      '温度 サンプリング時間
+        Call Reg_Load_StdHumi()             '基準湿度
         Call Reg_Load_Humi_LineType()       '湿度 線種
         Call Reg_Load_HumiSampleTime()      '湿度 サンプリング時間
 
