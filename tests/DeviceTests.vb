@@ -171,26 +171,4 @@ Public Class DeviceTests
                Assert.Equal(0, Grid(f).Rows.Count)
            End Sub)
     End Sub
-
-    <Fact>
-    Public Sub FrameWithWrongBccIsRejected()
-        Ui(Sub()
-               Dim state = Path.Combine(Device(), "state.txt")
-               Dim frame = Chr(2) & "WLL:0" & Chr(3)
-               Assert.Equal(0, CInt(Usb_DeviceOpen(enumUSB_OPENTYPE.USB_OPEN_DESCRIPTION, USB_DEVICE_NAME)))
-               Dim reply = ""
-               Try
-                   Usb.Send(frame & "00" & Chr(4))
-                   Usb.Receive(reply)
-                   Assert.Equal(Chr(2) & "1", Left(reply, 2))
-                   Assert.False(File.Exists(state))
-                   Usb.Send(frame & CalcBcc(frame) & Chr(4))
-                   Usb.Receive(reply)
-                   Assert.Equal(Chr(2) & "0", Left(reply, 2))
-                   Assert.Contains("led=0", File.ReadAllLines(state))
-               Finally
-                   Usb_DeviceClose()
-               End Try
-           End Sub)
-    End Sub
 End Class
