@@ -6,6 +6,7 @@ Public Class FrmDispGraph
     Private myPage As Integer
     Private myPage_Max As Integer
     Private PrintStartPage As Integer
+    Private WithEvents PrtToolBar As ToolBar                                'Mono のプレビューのツールバー
 
     Private Sub FrmGraph_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         FormLoadFlag = False
@@ -568,7 +569,10 @@ Public Class FrmDispGraph
         ' item as the built-in print button. The replacement keeps the icon but opens PrtDlg
         ' first, so a printer and page range can be chosen.
         MyToolStrip = TryCast(PrtPreview.Controls(1), ToolStrip)
-        If MyToolStrip Is Nothing Then Exit Sub                             'ツールバーが ToolStrip でない場合（Mono）はそのまま
+        If MyToolStrip Is Nothing Then                                      'ツールバーが ToolStrip でない場合（Mono）はその印刷ボタンにつなぐ
+            PrtToolBar = TryCast(PrtPreview.Controls(0), ToolBar)
+            Exit Sub
+        End If
 
         PrintButton_Image = MyToolStrip.Items(0).Image
 
@@ -588,6 +592,10 @@ Public Class FrmDispGraph
 
     End Sub
 
+    Private Sub PrtToolBar_ButtonClick(sender As Object, e As ToolBarButtonClickEventArgs) Handles PrtToolBar.ButtonClick
+        If e.Button Is PrtToolBar.Buttons(0) Then Print_Start(sender, e)
+    End Sub
+
     'プリンタ選択ボタンをクリックした時の処理
     Private Sub Print_Start(sender As Object, e As EventArgs)
         PrtDlg.Document = PrtDocChart
@@ -602,6 +610,7 @@ Public Class FrmDispGraph
         If PrtDlg.ShowDialog() = DialogResult.OK Then
             ' The print job is named after the log file without its extension.
             PrtDocChart.DocumentName = Path.GetFileNameWithoutExtension(modData.LogFileInfo.FileName)
+            PrtDocChart.PrintController = New Printing.StandardPrintController          'Mono ではプレビュー用が残るのでプリンタ用に戻す（StatusDialog 付きにすると次のプレビューが印刷になる）
             PrtDocChart.Print()
         End If
 

@@ -9,6 +9,7 @@ Public Class FrmFilemanage
     Private FileList() As String        'Logデータファイルリスト
     Private FileSelectFlag As Boolean   'True:ファイルが選択されている
     Private DataEditFlag As Boolean     'True:データファイルが編集された
+    Private WithEvents PrtToolBar As ToolBar    'Mono のプレビューのツールバー
 
     ''' <summary>
     ''' フォームロード処理
@@ -294,7 +295,10 @@ Public Class FrmFilemanage
         'プレビューウィンドのトップメニューから[印刷]ボタンを削除し
         ' プリンタを選択する機能のあるボタンを追加
         MyToolStrip = TryCast(Me.PrtPreView.Controls(1), ToolStrip)
-        If MyToolStrip Is Nothing Then Exit Sub 'ツールバーが ToolStrip でない場合（Mono）はそのまま
+        If MyToolStrip Is Nothing Then 'ツールバーが ToolStrip でない場合（Mono）はその印刷ボタンにつなぐ
+            PrtToolBar = TryCast(Me.PrtPreView.Controls(0), ToolBar)
+            Exit Sub
+        End If
         MyImage = MyToolStrip.Items(0).Image
         With MyNewButton
             .DisplayStyle = ToolStripItemDisplayStyle.Image
@@ -311,11 +315,16 @@ Public Class FrmFilemanage
 
     End Sub
 
+    Private Sub PrtToolBar_ButtonClick(ByVal sender As Object, ByVal e As ToolBarButtonClickEventArgs) Handles PrtToolBar.ButtonClick
+        If e.Button Is PrtToolBar.Buttons(0) Then Print_Start(sender, e)
+    End Sub
+
     Private Sub Print_Start(ByVal sender As Object, ByVal e As EventArgs)
         PrtDlg.Document = PrtFileDoc
         If PrtDlg.ShowDialog = Windows.Forms.DialogResult.OK Then
             '印刷時に表示する名前のデフォルトを設定
             PrtFileDoc.DocumentName = System.IO.Path.GetFileNameWithoutExtension(LogFileInfo.FileName) + "のファイル情報"
+            PrtFileDoc.PrintController = New StandardPrintController 'Mono ではプレビュー用が残るのでプリンタ用に戻す（StatusDialog 付きにすると次のプレビューが印刷になる）
             PrtFileDoc.Print()
         End If
     End Sub

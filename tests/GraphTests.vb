@@ -177,4 +177,28 @@ Public Class GraphTests
                End Using
            End Sub)
     End Sub
+
+    <Fact>
+    Public Sub PreviewPrintButtonOpensThePrinterDialogOncePerClick()
+        Ui(Sub()
+               SetLog(1)
+               Directory.CreateDirectory("C:\VS_DSP\Data")
+               Dim f As New FrmFilemanage
+               f.Show()
+               Dim asked = 0
+               For i = 1 To 2                                       '2 回目のプレビューでもボタン 1 回に 1 度だけ
+                   OnForm("prtPreView", Sub(p)
+                                            Dim bar = p.Controls.OfType(Of ToolBar).First   'Mono のプレビューのツールバー
+                                            OnForm("", Sub(d)                           'Mono のプリンタ選択画面には名前が無い
+                                                           asked += 1
+                                                           d.Close()
+                                                       End Sub)
+                                            GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bar, {New ToolBarButtonClickEventArgs(bar.Buttons(0))})
+                                            p.Close()
+                                        End Sub)
+                   Fire(f, "BtnPrint_Click")
+               Next
+               Assert.Equal(2, asked)
+           End Sub)
+    End Sub
 End Class

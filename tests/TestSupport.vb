@@ -83,7 +83,6 @@ Public Module TestSupport
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                 f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
             ElseIf FormHandlers.ContainsKey(f.Name) Then
-                Handled.Add(f)
                 Dim h = FormHandlers(f.Name)
                 FormHandlers.Remove(f.Name)
                 ' Run after this tick, so message boxes the handler raises are answered too.
