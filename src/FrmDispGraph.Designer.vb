@@ -219,7 +219,7 @@ Partial Class FrmDispGraph
         ChartArea1.AxisX.Enabled = System.Windows.Forms.DataVisualization.Charting.AxisEnabled.True
         ChartArea1.AxisX.Interval = 120.0R
         ChartArea1.AxisX.IsMarksNextToAxis = False
-        ChartArea1.AxisX.LabelStyle.Format = "dd日 HH:MM:ss"
+        ChartArea1.AxisX.LabelStyle.Format = "dd日 HH:mm:ss"
         ChartArea1.AxisX.LabelStyle.Interval = 0.0R
         ChartArea1.AxisX.LabelStyle.IntervalOffset = 0.0R
         ChartArea1.AxisX.LabelStyle.IntervalOffsetType = System.Windows.Forms.DataVisualization.Charting.DateTimeIntervalType.Auto

@@ -617,8 +617,10 @@ Public Class FrmDispGraph
     End Sub
 
     Private Sub PrtDocChart_BeginPrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles PrtDocChart.BeginPrint
-        ' Every print run, whether preview or printer, starts counting pages from zero.
+        ' Every print run, whether preview or printer, starts counting pages from zero, with the
+        ' axis on that page.
         Page = 0                                                            '表示ページを０にする
+        AxisX_Min_Update()
 
     End Sub
 
@@ -656,6 +658,7 @@ Public Class FrmDispGraph
         PageFieldPosY = e.MarginBounds.Top + e.MarginBounds.Height + e.Graphics.MeasureString(PageText, PageNumField).Height
 
         e.Graphics.DrawString(PageText, PageNumField, Brushes.Black, PageFieldPosX, PageFieldPosY)
+        PageNumField.Dispose()
 
         If e.PageSettings.PrinterSettings.PrintRange = System.Drawing.Printing.PrintRange.SomePages Then
             '印刷ページ指定の場合

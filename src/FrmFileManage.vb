@@ -285,6 +285,7 @@ Public Class FrmFilemanage
 
         ' All information is drawn on a single page.
         e.HasMorePages = False
+        PrintFont.Dispose()
     End Sub
 
     Private Sub PrtPreView_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrtPreView.Load

@@ -81,6 +81,10 @@ Public Class FrmLogSetting
                                 DispMessage_Error_SetLogging()
                             Case Else
                         End Select
+                    Case Else
+                        '通信エラーの場合、中止
+                        DispMessage_Error_CommIo()
+                        Exit Do
                 End Select
             Loop While response <> EnumCOMM_RESPONSE.COMM_RES_OK
         End If

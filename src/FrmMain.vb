@@ -156,6 +156,10 @@ Public Class FrmMain
                                 DispMessage_Error_SetLogging()
                             Case Else
                         End Select
+                    Case Else
+                        '通信エラーの場合、中止
+                        DispMessage_Error_CommIo()
+                        Exit Do
                 End Select
             Loop While response <> EnumCOMM_RESPONSE.COMM_RES_OK
         End If
@@ -250,6 +254,9 @@ Public Class FrmMain
                             .LogLedMode = CInt(tmp(10))                     'ログ時LED設定
                         End With
                     Case Else
+                        '通信エラーの場合、中止
+                        DispMessage_Error_CommIo()
+                        Exit Do
                 End Select
             Loop While response <> EnumCOMM_RESPONSE.COMM_RES_OK
 
@@ -272,6 +279,9 @@ Public Class FrmMain
                             Exit Do
                         End If
                     Case Else
+                        '通信エラーの場合、中止
+                        DispMessage_Error_CommIo()
+                        Exit Do
                 End Select
             Loop While response <> EnumCOMM_RESPONSE.COMM_RES_OK
 
@@ -347,6 +357,9 @@ Public Class FrmMain
                                     Exit Do
                                 End If
                             Case Else
+                                ' Any other failure leaves this entry unfilled at once, as
+                                ' three timeouts do.
+                                Exit Do
                         End Select
                     Loop While response <> EnumCOMM_RESPONSE.COMM_RES_OK
                 Next Index
@@ -422,6 +435,10 @@ EndErrorHandle:
                                 DispMessage_Error_LogFileErase()
                             Case Else
                         End Select
+                    Case Else
+                        '通信エラーの場合、中止
+                        DispMessage_Error_CommIo()
+                        Exit Do
                 End Select
             Loop While response <> EnumCOMM_RESPONSE.COMM_RES_OK
 
@@ -482,6 +499,9 @@ EndErrorHandle:
                             Exit Do
                         End If
                     Case Else
+                        '通信エラーの場合、中止
+                        DispMessage_Error_CommIo()
+                        Exit Do
                 End Select
             Loop While response <> EnumCOMM_RESPONSE.COMM_RES_OK
 
@@ -506,6 +526,9 @@ EndErrorHandle:
                             Exit Do
                         End If
                     Case Else
+                        '通信エラーの場合、中止
+                        DispMessage_Error_CommIo()
+                        Exit Do
                 End Select
             Loop While response <> EnumCOMM_RESPONSE.COMM_RES_OK
             '詳細情報表示
@@ -644,6 +667,7 @@ EndErrorHandle:
             LblLogFileCount.Text = ""           'ログファイル数表示クリア
             LblLogInterval.Text = ""            'データ時間間隔表示クリア
             LblClock.Text = ""
+            LblLogMode.Text = ""
             DgvLogFile.Rows.Clear()             'ログファイルリスト表示クリア
         End With
     End Sub
@@ -840,6 +864,8 @@ EndProcess:
             For i = 0 To MaxCnt / DataCntPerRecord - 1
                 Application.DoEvents()
                 LogDataGetCount += 1                         '取得数を１つ加算
+                ' 取得中止ボタンで中断された場合、この記録は処理しない
+                If CommCancelFlag = True Then Return -1
                 With MeasureData(i)
                     .MeasureDateTime = DateTime.ParseExact(tmp(i * DataCntPerRecord + 1), "yyMMddHHmmss", Nothing)
                     ' For example, 1234 becomes 12.34 km/h, 235 becomes 23.5 ℃, and 608 becomes

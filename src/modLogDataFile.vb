@@ -153,10 +153,11 @@ Module modLogDataFile
                             Continue For
 
                         Case "測定場所"
-                            LogFileInfo.MeasureLocation = strRow(1)
+                            ' The whole rest of the row, so a comma in the text is kept.
+                            LogFileInfo.MeasureLocation = strData(RowIdx).Substring(strRow(0).Length + 1)
 
                         Case "記録者"
-                            LogFileInfo.Person = strRow(1)
+                            LogFileInfo.Person = strData(RowIdx).Substring(strRow(0).Length + 1)
 
                         Case "備考"
                             ' One element per field after the label, so "備考,a,b" gives Comment(0

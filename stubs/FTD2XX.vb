@@ -2,7 +2,8 @@
 '   Stand-in for FTDI's D2XX driver binding (FTD2XX.DLL), which can't be had here.
 '   It holds only the calls that ClsUsb and modUsb make. Behind it stands the logger
 '   stand-in (stubs/LoggerDevice.vb): one "COMM-01" device is attached while the
-'   folder named by the environment variable VSDSP_DEVICE exists.
+'   folder named by the environment variable VSDSP_DEVICE exists; once that folder is
+'   gone, an open handle's reads and writes fail as after unplugging.
 ' ================================================================================
 Module FTD2XX
     ' D2XX's status codes
@@ -78,6 +79,7 @@ Module FTD2XX
     Public Function FT_Write_String(ByVal Handle As Integer, ByVal Buffer As String, ByVal BytesToWrite As Integer, ByRef BytesWritten As Integer) As FT_RESULT_t
         BytesWritten = 0
         If Not IsOpen(Handle) Then Return FT_RESULT_t.FT_INVALID_HANDLE
+        If Not LoggerDevice.Attached() Then Return FT_RESULT_t.FT_IO_ERROR
         LoggerDevice.Write(Left(Buffer, BytesToWrite))
         BytesWritten = Math.Min(BytesToWrite, Len(Buffer))
         Return FT_RESULT_t.FT_OK
@@ -89,6 +91,7 @@ Module FTD2XX
     Public Function FT_Read_String(ByVal Handle As Integer, ByRef Buffer As String, ByVal BytesToRead As Integer, ByRef BytesReturned As Integer) As FT_RESULT_t
         BytesReturned = 0
         If Not IsOpen(Handle) Then Return FT_RESULT_t.FT_INVALID_HANDLE
+        If Not LoggerDevice.Attached() Then Return FT_RESULT_t.FT_IO_ERROR
         Dim Data As String = LoggerDevice.Read(BytesToRead)
         BytesReturned = Len(Data)
         Buffer = Data & Mid(Buffer, BytesReturned + 1)

@@ -90,6 +90,11 @@ Public Class DeviceTests
                Assert.Equal({"ロギング時LEDを「10秒自動消灯」に設定しました。"}, Messages)
                Assert.Contains("led=2", File.ReadAllLines(Path.Combine(dir, "state.txt")))
                Assert.Equal("2", GetSetting("VS_DSP", "SYSTEM", "LedMode"))
+               ' Unplugged once the command has begun: the write fails, and the command ends with its message.
+               f.BeginInvoke(New Action(Sub() Directory.Delete(dir, True)))
+               Fire(f, "BtnLedSet_Click")
+               Assert.Equal("通信エラーが発生しました。", Messages.Last())
+               Assert.True(Ctl(Of Button)(f, "BtnGetInfo").Enabled)
            End Sub)
     End Sub
 
@@ -113,6 +118,28 @@ Public Class DeviceTests
                Assert.Equal(#2025/06/10 09:10:00#, MeasureData(1).MeasureDateTime)
                Assert.Equal({1.25F, -5.0F, 99.9F}, {MeasureData(0).Velo, MeasureData(1).Temp, MeasureData(1).Humi})
                Assert.Equal({0, 1, 0}, MeasureData.Select(Function(m) m.PowerFail))
+
+               ' 取得中止 while a long log's records are parsed: parsing stops there.
+               File.WriteAllLines(Path.Combine(Environment.GetEnvironmentVariable("VSDSP_DEVICE"), "log2.txt"),
+                                  Enumerable.Range(0, 5000).Select(Function(i) #2025/06/11 12:00:00#.AddMinutes(i).ToString("yyyy/MM/dd HH:mm:ss") & ",1.00,20.0,50.0,0"))
+               Fire(f, "BtnGetInfo_Click")
+               SelectLog(f, 1)
+               Messages.Clear()
+               Dim stopper As New Windows.Forms.Timer With {.Interval = 1}
+               AddHandler stopper.Tick, Sub()
+                                            If Txt(f, "LblMessage") <> "データ処理中・・・" Then Exit Sub
+                                            stopper.Stop()
+                                            Fire(f, "BtnGetLogData_Click")
+                                        End Sub
+               stopper.Start()
+               OnForm("FrmLogData", Sub(w)
+                                        Answer(DialogResult.Yes)
+                                        w.Close()
+                                    End Sub)
+               Fire(f, "BtnGetLogData_Click")
+               stopper.Dispose()
+               Assert.Equal({"ログデータの取得を中止しました。", "ログデータの処理を中断しました。"}, Messages.Take(2))
+               Assert.Equal(Nothing, MeasureData(4999).MeasureDateTime)
            End Sub)
     End Sub
 

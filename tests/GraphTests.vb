@@ -130,6 +130,10 @@ Public Class GraphTests
                ps.FromPage = 2 : ps.ToPage = 3
                Assert.Equal({"3 / 4", "2 / 4"}, PrintAll(g))
                Assert.Equal(Start.AddHours(1).ToOADate, AxisX(g).Minimum, 9)
+               ' Printing all pages again from the preview, where page 2 is shown: page 1 is drawn on its own axis.
+               ps.PrintRange = PrintRange.AllPages
+               Fire(g, "PrtDocChart_BeginPrint", New PrintEventArgs)
+               Assert.Equal(Start.ToOADate, AxisX(g).Minimum, 9)
            End Sub)
     End Sub
 
