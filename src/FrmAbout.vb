@@ -19,23 +19,23 @@ Public NotInheritable Class FrmAbout
         Dim vMinor As Integer = My.Application.Info.Version.Minor
         Dim vBuild As Integer = My.Application.Info.Version.Build
 
-        Dim v2 As String
+        Dim VersionText As String
 
         ' Minor is padded to two digits and a zero build is dropped, so 1.5.0 shows as "1.05" and
         ' 1.5.3 as "1.05.3"; the revision is never shown.
         If vBuild = 0 Then
-            v2 = vMajor.ToString() + "." + vMinor.ToString("00")
+            VersionText = vMajor.ToString() + "." + vMinor.ToString("00")
         Else
-            v2 = vMajor.ToString() + "." + vMinor.ToString("00") + "." + vBuild.ToString()
+            VersionText = vMajor.ToString() + "." + vMinor.ToString("00") + "." + vBuild.ToString()
         End If
 
-        LblVersion.Text = "Version " + v2
+        LblVersion.Text = "Version " + VersionText
         LblCopyright.Text = My.Application.Info.Copyright
         LblCompanyName.Text = My.Application.Info.CompanyName
 
     End Sub
 
-    Private Sub BtnOK_Click_1(sender As Object, e As EventArgs) Handles BtnOK.Click
+    Private Sub BtnOK_Click(sender As Object, e As EventArgs) Handles BtnOK.Click
         Me.Close()
     End Sub
 

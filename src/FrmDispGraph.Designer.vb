@@ -91,7 +91,7 @@ Partial Class FrmDispGraph
         Me.PrtDlg = New System.Windows.Forms.PrintDialog()
         Me.PrtDocChart = New System.Drawing.Printing.PrintDocument()
         Me.CboVeloAxis = New System.Windows.Forms.ComboBox()
-        Me.lblDustAxisTitle = New System.Windows.Forms.Label()
+        Me.LblVeloAxisTitle = New System.Windows.Forms.Label()
         CType(Me.Chart1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GrpPage.SuspendLayout()
         Me.SuspendLayout()
@@ -508,15 +508,15 @@ Partial Class FrmDispGraph
         Me.CboVeloAxis.Size = New System.Drawing.Size(89, 23)
         Me.CboVeloAxis.TabIndex = 27
         '
-        'lblDustAxisTitle
+        'LblVeloAxisTitle
         '
-        Me.lblDustAxisTitle.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.lblDustAxisTitle.Location = New System.Drawing.Point(515, 48)
-        Me.lblDustAxisTitle.Name = "lblDustAxisTitle"
-        Me.lblDustAxisTitle.Size = New System.Drawing.Size(89, 23)
-        Me.lblDustAxisTitle.TabIndex = 28
-        Me.lblDustAxisTitle.Text = "風速軸"
-        Me.lblDustAxisTitle.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.LblVeloAxisTitle.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.LblVeloAxisTitle.Location = New System.Drawing.Point(515, 48)
+        Me.LblVeloAxisTitle.Name = "LblVeloAxisTitle"
+        Me.LblVeloAxisTitle.Size = New System.Drawing.Size(89, 23)
+        Me.LblVeloAxisTitle.TabIndex = 28
+        Me.LblVeloAxisTitle.Text = "風速軸"
+        Me.LblVeloAxisTitle.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'FrmDispGraph
         '
@@ -524,7 +524,7 @@ Partial Class FrmDispGraph
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1008, 695)
         Me.Controls.Add(Me.CboVeloAxis)
-        Me.Controls.Add(Me.lblDustAxisTitle)
+        Me.Controls.Add(Me.LblVeloAxisTitle)
         Me.Controls.Add(Me.CboTimeAxis)
         Me.Controls.Add(Me.LblTimeAxisTitle)
         Me.Controls.Add(Me.GrpPage)
@@ -587,5 +587,5 @@ Partial Class FrmDispGraph
     Friend WithEvents PrtDlg As PrintDialog
     Friend WithEvents PrtDocChart As Printing.PrintDocument
     Friend WithEvents CboVeloAxis As ComboBox
-    Friend WithEvents lblDustAxisTitle As Label
+    Friend WithEvents LblVeloAxisTitle As Label
 End Class

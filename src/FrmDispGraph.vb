@@ -8,7 +8,7 @@ Public Class FrmDispGraph
     Private PrintStartPage As Integer
     Private WithEvents PrtToolBar As ToolBar                                'Mono のプレビューのツールバー
 
-    Private Sub FrmGraph_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmDispGraph_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         FormLoadFlag = False
 
         ' Only the file-management screen shows the measurement-info button. Other parent values
@@ -339,13 +339,13 @@ Public Class FrmDispGraph
 
     Private Function GetData() As DataSet
         Dim TmpDataSet As DataSet
-        Dim TmpDataTabel As DataTable
+        Dim TmpDataTable As DataTable
         Dim Tmp_DataRow As DataRow
         Dim SampleIdx As Integer
         TmpDataSet = New DataSet            '戻り値のデータセット
-        TmpDataTabel = New DataTable        'データセットに登録するデータテーブル
+        TmpDataTable = New DataTable        'データセットに登録するデータテーブル
 
-        With TmpDataTabel
+        With TmpDataTable
 
             '-----< コラムの追加 >-----
             .Columns.Add("MeasureDateTime", Type.GetType("System.DateTime"))    '測定日時
@@ -354,7 +354,7 @@ Public Class FrmDispGraph
             .Columns.Add("湿度", Type.GetType("System.Single"))             '湿度
 
         End With
-        TmpDataSet.Tables.Add(TmpDataTabel)
+        TmpDataSet.Tables.Add(TmpDataTable)
 
         For SampleIdx = 0 To UBound(modData.MeasureData)
             '-----< データの数だけセットする >-----

@@ -641,7 +641,7 @@ EndErrorHandle:
         swErrorLogFile.Close()
     End Sub
 
-    Private Sub DgvLogData_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvLogFile.CellClick
+    Private Sub DgvLogFile_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvLogFile.CellClick
         'ログファイルリストの行が選択された場合、選択されたログファイルのデータを操作用データに格納
         If DgvLogFile.CurrentCell Is Nothing Then Exit Sub
         ' Grid rows are 0-based and file numbers are 1-based.

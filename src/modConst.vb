@@ -69,7 +69,7 @@ Module modConst
     ''' <summary>
     ''' Same 400 as the note on LogFileInfo_t.Comment.
     ''' </summary>
-    Public Const LIMIT_COMMECT_LENGTH As Integer = 400
+    Public Const LIMIT_COMMENT_LENGTH As Integer = 400
     ' Print title string
     Public Const PRINT_TITLE_MEASURE_LOCATION As String = "測定場所　　　　："
     Public Const PRINT_TITLE_PERSON As String = "記録者　　　　　："

@@ -27,7 +27,7 @@ Public Class DeviceTests
 
     Private Shared Sub SelectLog(f As FrmMain, row As Integer)
         Grid(f).CurrentCell = Grid(f).Rows(row).Cells(0)
-        Fire(f, "DgvLogData_CellClick", New DataGridViewCellEventArgs(0, row))
+        Fire(f, "DgvLogFile_CellClick", New DataGridViewCellEventArgs(0, row))
     End Sub
 
     <Fact>
