@@ -24,7 +24,7 @@ Module Comm
         End If
 
         ' USBデバイスオープン
-        Comm_DeviceCheck = Usb_DeviceOpen(enumUSB_OPENTYPE.USB_OPEN_DESCRIPTION, "COMM-01")
+        Comm_DeviceCheck = Usb_DeviceOpen(enumUSB_OPENTYPE.USB_OPEN_DESCRIPTION, USB_DEVICE_NAME)
         If Comm_DeviceCheck <> FTD2XX.FT_RESULT_t.FT_OK Then
             DispMessage_Error_UsbDeviceNone()
             Exit Function
@@ -47,35 +47,35 @@ Module Comm
     Public Function Comm_RID(ByRef rdt As String) As EnumCOMM_RESPONSE
         Comm_RID = Send_RID()
         If Comm_RID = EnumCOMM_RESPONSE.COMM_RES_OK Then
-            Comm_RID = GetReceiveData(rdt, 500)
+            Comm_RID = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
     End Function
 
     Public Function Comm_RLF(Index As Integer, ByRef rdt As String) As EnumCOMM_RESPONSE
         Comm_RLF = Send_RLF(Index)
         If Comm_RLF = EnumCOMM_RESPONSE.COMM_RES_OK Then
-            Comm_RLF = GetReceiveData(rdt, 500)
+            Comm_RLF = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
     End Function
 
     Public Function Comm_ELF(ByRef rdt As String) As EnumCOMM_RESPONSE
         Comm_ELF = Send_ELF()
         If Comm_ELF = EnumCOMM_RESPONSE.COMM_RES_OK Then
-            Comm_ELF = GetReceiveData(rdt, 10000)
+            Comm_ELF = GetReceiveData(rdt, COMM_LOG_ERASE_TIMEOUT)
         End If
     End Function
 
     Public Function Comm_RLG(LogFileNo As Integer, ByRef rdt As String) As EnumCOMM_RESPONSE
         Comm_RLG = Send_RLG(LogFileNo)
         If Comm_RLG = EnumCOMM_RESPONSE.COMM_RES_OK Then
-            Comm_RLG = GetReceiveData(rdt, 3000)
+            Comm_RLG = GetReceiveData(rdt, COMM_LOG_DATA_RECEIVE_TIMEOUT)
         End If
     End Function
 
     Public Function Comm_RCL(ByRef rdt As String) As EnumCOMM_RESPONSE
         Comm_RCL = Send_RCL()
         If Comm_RCL = EnumCOMM_RESPONSE.COMM_RES_OK Then
-            Comm_RCL = GetReceiveData(rdt, 500)
+            Comm_RCL = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
     End Function
 
@@ -89,91 +89,91 @@ Module Comm
     Public Function Comm_WST(interval As Integer, ByRef rdt As String) As EnumCOMM_RESPONSE
         Comm_WST = Send_WST(interval)
         If Comm_WST = EnumCOMM_RESPONSE.COMM_RES_OK Then
-            Comm_WST = GetReceiveData(rdt, 500)
+            Comm_WST = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
     End Function
 
     Public Function Comm_OCT(ByRef mode As Integer, ByRef rdt As String) As EnumCOMM_RESPONSE
         Comm_OCT = Send_OCT(mode)
         If Comm_OCT = EnumCOMM_RESPONSE.COMM_RES_OK Then
-            Comm_OCT = GetReceiveData(rdt, 500)
+            Comm_OCT = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
     End Function
 
     Public Function Comm_TCI(ByRef rdt As String) As EnumCOMM_RESPONSE
         Comm_TCI = Send_TCI()
         If Comm_TCI = EnumCOMM_RESPONSE.COMM_RES_OK Then
-            Comm_TCI = GetReceiveData(rdt, 500)
+            Comm_TCI = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
     End Function
 
     Public Function Comm_RMT(ByRef rdt As String) As EnumCOMM_RESPONSE
         Comm_RMT = Send_RMT()
         If Comm_RMT = EnumCOMM_RESPONSE.COMM_RES_OK Then
-            Comm_RMT = GetReceiveData(rdt, 500)
+            Comm_RMT = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
     End Function
 
     Public Function Comm_RTC(ByRef rdt As String) As EnumCOMM_RESPONSE
         Comm_RTC = Send_RTC()
         If Comm_RTC = EnumCOMM_RESPONSE.COMM_RES_OK Then
-            Comm_RTC = GetReceiveData(rdt, 500)
+            Comm_RTC = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
     End Function
 
     Public Function Comm_WTC(type As Integer, t_coefs() As TempCoefs_t, ByRef rdt As String) As EnumCOMM_RESPONSE
         Comm_WTC = Send_WTC(type, t_coefs)
         If Comm_WTC = EnumCOMM_RESPONSE.COMM_RES_OK Then
-            Comm_WTC = GetReceiveData(rdt, 500)
+            Comm_WTC = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
     End Function
 
     Public Function Comm_OCH(mode As Integer, ByRef rdt As String) As EnumCOMM_RESPONSE
         Comm_OCH = Send_OCH(mode)
         If Comm_OCH = EnumCOMM_RESPONSE.COMM_RES_OK Then
-            Comm_OCH = GetReceiveData(rdt, 500)
+            Comm_OCH = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
     End Function
 
     Public Function Comm_HCI(ByRef rdt As String) As EnumCOMM_RESPONSE
         Comm_HCI = Send_HCI()
         If Comm_HCI = EnumCOMM_RESPONSE.COMM_RES_OK Then
-            Comm_HCI = GetReceiveData(rdt, 500)
+            Comm_HCI = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
     End Function
 
     Public Function Comm_RMH(ByRef rdt As String) As EnumCOMM_RESPONSE
         Comm_RMH = Send_RMH()
         If Comm_RMH = EnumCOMM_RESPONSE.COMM_RES_OK Then
-            Comm_RMH = GetReceiveData(rdt, 500)
+            Comm_RMH = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
     End Function
 
     Public Function Comm_RHC(sel As Integer, ByRef rdt As String) As EnumCOMM_RESPONSE
         Comm_RHC = Send_RHC(sel)
         If Comm_RHC = EnumCOMM_RESPONSE.COMM_RES_OK Then
-            Comm_RHC = GetReceiveData(rdt, 500)
+            Comm_RHC = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
     End Function
 
     Public Function Comm_WHC(type As Integer, h_coefs() As HumiCoefs_t, ByRef rdt As String) As EnumCOMM_RESPONSE
         Comm_WHC = Send_WHC(type, h_coefs)
         If Comm_WHC = EnumCOMM_RESPONSE.COMM_RES_OK Then
-            Comm_WHC = GetReceiveData(rdt, 500)
+            Comm_WHC = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
     End Function
 
     Public Function Comm_WLG(ByRef SetData As ClsSetData, ByRef rdt As String) As EnumCOMM_RESPONSE
         Comm_WLG = Send_WLG(SetData)
         If Comm_WLG = EnumCOMM_RESPONSE.COMM_RES_OK Then
-            Comm_WLG = GetReceiveData(rdt, 500)
+            Comm_WLG = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
     End Function
 
     Public Function Comm_WLL(mode As Integer, ByRef rdt As String) As EnumCOMM_RESPONSE
         Comm_WLL = Send_WLL(mode)
         If Comm_WLL = EnumCOMM_RESPONSE.COMM_RES_OK Then
-            Comm_WLL = GetReceiveData(rdt, 500)
+            Comm_WLL = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
     End Function
 
@@ -325,9 +325,9 @@ Module Comm
 
         ' Frame is STX, command, ETX, BCC, EOT. The BCC is computed on the text with STX and ETX
         ' already in place. cmd is ByRef, so a caller's variable ends up wrapped.
-        cmd = Chr(2) & cmd & Chr(3)
+        cmd = Chr(STX) & cmd & Chr(ETX)
         bcc = CalcBcc(cmd)
-        sendstr = cmd & bcc & Chr(4)
+        sendstr = cmd & bcc & Chr(EOT)
 
         Usb.Send(sendstr)
 
@@ -399,8 +399,8 @@ Module Comm
         AllReceiveData = AllReceiveData & rdt
         ReceiveData = ReceiveData & rdt
         ' InStr is 1-based and returns 0 when absent; only the first STX and first EOT are used.
-        StartP = InStr(ReceiveData, Chr(2))
-        EndP = InStr(ReceiveData, Chr(4))
+        StartP = InStr(ReceiveData, Chr(STX))
+        EndP = InStr(ReceiveData, Chr(EOT))
         If StartP <> 0 And EndP <> 0 And StartP < EndP Then
             ' E.g. ReceiveData "x"+STX+"AB"+ETX+"c"+EOT gives StartP 2, EndP 7 and a 6-character
             ' frame; the leading "x" and anything after EOT in the same chunk are dropped.

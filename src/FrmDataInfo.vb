@@ -11,8 +11,8 @@ Public Class FrmDataInfo
         With LogFileInfo
 
             LblFileName.Text = .FileName
-            LblStartDateTime.Text = .LogFileData.StartDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒")
-            LblEndDateTime.Text = .LogFileData.EndDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒")
+            LblStartDateTime.Text = .LogFileData.StartDateTime.ToString(LOGFILE_DATETIME_FORMAT)
+            LblEndDateTime.Text = .LogFileData.EndDateTime.ToString(LOGFILE_DATETIME_FORMAT)
             LblMeasureLocation.Text = .MeasureLocation
             LblPerson.Text = .Person
             LblComment.Text = ""
@@ -62,11 +62,11 @@ Public Class FrmDataInfo
 
             Select Case .ColumnIndex
                 Case 2
-                    LowerValue = 0.0 : UpperValue = 10.0
+                    LowerValue = EDIT_VALUE_VELO_MIN : UpperValue = EDIT_VALUE_VELO_MAX
                 Case 3
-                    LowerValue = -20.0 : UpperValue = 100.0
+                    LowerValue = EDIT_VALUE_TEMP_MIN : UpperValue = EDIT_VALUE_TEMP_MAX
                 Case 4
-                    LowerValue = 0.0 : UpperValue = 100.0
+                    LowerValue = EDIT_VALUE_HUMI_MIN : UpperValue = EDIT_VALUE_HUMI_MAX
             End Select
 
             ' Only columns 2 to 4 are checked. Other columns leave both bounds at 0, so this guard

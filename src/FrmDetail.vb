@@ -22,14 +22,14 @@ Public Class FrmDetail
             Else
                 LblDateEnable.Text = "無効"
             End If
-            LblStartDateTime.Text = .LoggingStartTime.ToString("yyyy/MM/dd HH:mm:ss")
+            LblStartDateTime.Text = .LoggingStartTime.ToString(LOGDATA_DATETIME_FORMAT)
             '記録終了方法表示（0:終了日時 1:終了時間）
             If .LoggingEndSelect = 0 Then
                 LblLogEndSelect.Text = TITLE_SET_END_DATETIME
             Else
                 LblLogEndSelect.Text = TITLE_SET_END_TIME
             End If
-            LblEndDateTime.Text = .LoggingEndTime.ToString("yyyy/MM/dd HH:mm:ss")
+            LblEndDateTime.Text = .LoggingEndTime.ToString(LOGDATA_DATETIME_FORMAT)
             LblLoggingTime.Text = .LoggingTime.ToString
             ' Modes outside 0 to 2 leave the label blank, as Save_LogData writes no row for them.
             Select Case .LogLedMode

@@ -28,10 +28,10 @@ Public Class FrmDispGraph
         End Select
 
         LblFileName.Text = modData.LogFileInfo.FileName                 'ファイル名
-        LblStartDateTime.Text = modData.LogFileInfo.LogFileData.StartDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒")
-        LblEndDateTime.Text = modData.LogFileInfo.LogFileData.EndDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒")
+        LblStartDateTime.Text = modData.LogFileInfo.LogFileData.StartDateTime.ToString(LOGFILE_DATETIME_FORMAT)
+        LblEndDateTime.Text = modData.LogFileInfo.LogFileData.EndDateTime.ToString(LOGFILE_DATETIME_FORMAT)
         ' The interval is shown in whole seconds.
-        LblLogInterval.Text = modData.LogFileInfo.LogFileData.LogInterval.ToString("#0") & "秒"
+        LblLogInterval.Text = modData.LogFileInfo.LogFileData.LogInterval.ToString(LOG_INTERVAL_FORMAT) & "秒"
 
         '-----<　データセットを作成する　>-----
         modData.Graph_DataSet = GetData()
@@ -244,7 +244,7 @@ Public Class FrmDispGraph
             .LabelStyle.IntervalType = DateTimeIntervalType.Auto
             .LabelStyle.IntervalOffset = 0
             .LabelStyle.IntervalOffsetType = DateTimeIntervalType.Auto
-            .LabelStyle.Format = "dd日HH:mm:ss"
+            .LabelStyle.Format = GRAPH_DATETIME_FORMAT
 
         End With
 

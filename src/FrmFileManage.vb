@@ -54,8 +54,8 @@ Public Class FrmFilemanage
         With LogFileInfo
             ' FileName is stored so Print_Start can name the print job after the file.
             .FileName = Path.GetFileName(FileList(LstDataFile.SelectedIndex))
-            LblStartDateTime.Text = (LogFileInfo.LogFileData.StartDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
-            LblEndDateTime.Text = (LogFileInfo.LogFileData.EndDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
+            LblStartDateTime.Text = (LogFileInfo.LogFileData.StartDateTime.ToString(LOGFILE_DATETIME_FORMAT))
+            LblEndDateTime.Text = (LogFileInfo.LogFileData.EndDateTime.ToString(LOGFILE_DATETIME_FORMAT))
             LblMeasureLocation.Text = (LogFileInfo.MeasureLocation)
             LblPerson.Text = (LogFileInfo.Person)
             LblComment.Text = ""
@@ -135,7 +135,7 @@ Public Class FrmFilemanage
         Dim i As Integer
 
         'Dataフォルダ以下のCSVファイルをすべて取得
-        FileList = Directory.GetFiles("C:\VS_DSP\Data", "*.csv")
+        FileList = Directory.GetFiles(DATA_SAVE_FOLDER, "*.csv")
 
         ' With no CSV files, UBound is -1 and ReDim gives an empty array, so the loop does not
         ' run.
@@ -203,18 +203,18 @@ Public Class FrmFilemanage
         CommentRight = e.Graphics.MeasureString("備考　　　　　　：１２３４５６７８９０１２３４５６７８９０１２３", PrintFont).Width
 
         '測定場所
-        PrintString = "測定場所　　　　：" + LogFileInfo.MeasureLocation
+        PrintString = PRINT_TITLE_MEASURE_LOCATION + LogFileInfo.MeasureLocation
         e.Graphics.DrawString(PrintString, PrintFont, Brushes.Black, x, y)
         y = CType(y + PrintFont.GetHeight(e.Graphics), Integer)
 
         '記録者
-        PrintString = "記録者　　　　　：" + LogFileInfo.Person
+        PrintString = PRINT_TITLE_PERSON + LogFileInfo.Person
         e.Graphics.DrawString(PrintString, PrintFont, Brushes.Black, x, y)
 
         ' With no comments, the label line is still printed so the layout keeps the same rows.
         If LogFileInfo.Comment.Length = 0 Then
             y = CType(y + PrintFont.GetHeight(e.Graphics), Integer)
-            PrintString = "備考　　　　　　："
+            PrintString = PRINT_TITLE_COMMENT
             e.Graphics.DrawString(PrintString, PrintFont, Brushes.Black, x, y)
         Else
             For i = 0 To LogFileInfo.Comment.Length - 1
@@ -225,7 +225,7 @@ Public Class FrmFilemanage
 
                 '最初の行は「備考」つける。２行目以降はつけない
                 If i = 0 Then
-                    Prefix = "備考　　　　　　："
+                    Prefix = PRINT_TITLE_COMMENT
                 Else
                     Prefix = "　　　　　　　"
                 End If
@@ -270,17 +270,17 @@ Public Class FrmFilemanage
 
         '記録開始日時
         y = CType(y + PrintFont.GetHeight(e.Graphics), Integer)
-        PrintString = "記録開始日時　　：" + LogFileInfo.LogFileData.StartDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒")
+        PrintString = PRINT_TITLE_START_DATETIME + LogFileInfo.LogFileData.StartDateTime.ToString(LOGFILE_DATETIME_FORMAT)
         e.Graphics.DrawString(PrintString, PrintFont, Brushes.Black, x, y)
 
         '記録終了日時
         y = CType(y + PrintFont.GetHeight(e.Graphics), Integer)
-        PrintString = "記録終了日時　　：" + LogFileInfo.LogFileData.EndDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒")
+        PrintString = PRINT_TITLE_END_DATETIME + LogFileInfo.LogFileData.EndDateTime.ToString(LOGFILE_DATETIME_FORMAT)
         e.Graphics.DrawString(PrintString, PrintFont, Brushes.Black, x, y)
 
         '記録間隔
         y = CType(y + PrintFont.GetHeight(e.Graphics), Integer)
-        PrintString = "記録間隔　　　　：" + LogFileInfo.LogFileData.LogInterval.ToString + "秒"
+        PrintString = PRINT_TITLE_LOG_INTERVAL + LogFileInfo.LogFileData.LogInterval.ToString + "秒"
         e.Graphics.DrawString(PrintString, PrintFont, Brushes.Black, x, y)
 
         ' All information is drawn on a single page.

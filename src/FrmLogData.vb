@@ -31,8 +31,8 @@ Public Class FrmLogData
         'ログファイルの記録開始、終了日時を表示
         With modData.LogFileInfo
             ' HH gives a 24-hour clock.
-            Me.TxtStartDateTime.Text = .LogFileData.StartDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒")
-            Me.TxtEndDateTime.Text = .LogFileData.EndDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒")
+            Me.TxtStartDateTime.Text = .LogFileData.StartDateTime.ToString(LOGFILE_DATETIME_FORMAT)
+            Me.TxtEndDateTime.Text = .LogFileData.EndDateTime.ToString(LOGFILE_DATETIME_FORMAT)
             'ログファイルの測定場所を表示
             Me.TxtMeasureLocation.Text = .MeasureLocation
             'ログファイルの記録者を表示
@@ -80,10 +80,10 @@ Public Class FrmLogData
         'ファイル保存ダイアログボックス表示
         Dim sFileName As String
         With Me.DlgFileSave
-            .InitialDirectory = "C:\VS_DSP\Data"
-            .DefaultExt = ".csv"
+            .InitialDirectory = DATA_SAVE_FOLDER
+            .DefaultExt = DATA_FILE_EXT
             .FileName = "*.csv"
-            .Filter = "カンマ区切りファイル(*.csv)|*.csv"
+            .Filter = DATA_FILE_FILTER
             .CheckFileExists = False
             .OverwritePrompt = True
             ' A cancelled dialog leaves LogFileInfo and the saved flag unchanged.

@@ -33,9 +33,9 @@ Public Class FrmMain
         ' not empty, so clearing it here hides them.
         DeviceInfo.LogFileCount = 0
         '「C:\VS_DSP\Data」フォルダーがない場合に作成
-        If Directory.Exists("C:\VS_DSP\Data") = False Then
+        If Directory.Exists(DATA_SAVE_FOLDER) = False Then
             ' The folder must exist before ErrorLogFile_Save appends ErrorLog.txt inside it.
-            MkDir("C:\VS_DSP\Data")
+            MkDir(DATA_SAVE_FOLDER)
         End If
         'パスワードが間違っている場合にメーカーメニューを非表示にする
         If SystemPassword = "MAKER_PASSWORD" Then
@@ -136,7 +136,7 @@ Public Class FrmMain
                         RetryCount += 1S
                         ' After three timeouts the command is abandoned with a no-response
                         ' message.
-                        If RetryCount >= 3 Then
+                        If RetryCount >= RETRY_MAX Then
                             DispMessage_Error_NoResponse()
                             Exit Do
                         End If
@@ -216,7 +216,7 @@ Public Class FrmMain
                     Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                         'タイムアウトの場合リトライ
                         RetryCount += 1S
-                        If RetryCount >= 3 Then
+                        If RetryCount >= RETRY_MAX Then
                             DispMessage_Error_NoResponse()
                             Exit Do
                         End If
@@ -232,7 +232,7 @@ Public Class FrmMain
                             Exit Do
                         End If
                         'バージョンチェック
-                        If Trim(tmp(11).Substring(0, "VS".Length)) <> "VS" Then
+                        If Trim(tmp(11).Substring(0, DEVICE_CHECK_CODE.Length)) <> DEVICE_CHECK_CODE Then
                             DispMessage_Error_Info()
                             Exit Do
                         End If
@@ -270,11 +270,11 @@ Public Class FrmMain
                         tc = CInt(tmp(0).Substring(1, 1))    '時刻取得
                         ' The clock uses a 4-digit year. Only the first 14 characters are parsed,
                         ' and anything after them is ignored.
-                        DeviceInfo.Clock = DateTime.ParseExact(tmp(1).Substring(0, 14), "yyyyMMddHHmmss", Nothing).ToString("yyyy/MM/dd HH:mm:ss")
+                        DeviceInfo.Clock = DateTime.ParseExact(tmp(1).Substring(0, 14), "yyyyMMddHHmmss", Nothing).ToString(CLOCK_DATETIME_FORMAT)
                     Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                         'タイムアウトの場合リトライ
                         RetryCount += 1S
-                        If RetryCount >= 3 Then
+                        If RetryCount >= RETRY_MAX Then
                             DispMessage_Error_NoResponse()
                             Exit Do
                         End If
@@ -353,7 +353,7 @@ Public Class FrmMain
                                 RetryCount += 1S
                                 ' After three timeouts the method moves on to the next file and
                                 ' leaves this entry unfilled.
-                                If RetryCount >= 3 Then
+                                If RetryCount >= RETRY_MAX Then
                                     Exit Do
                                 End If
                             Case Else
@@ -417,7 +417,7 @@ EndErrorHandle:
                     Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                         'タイムアウトの場合リトライ
                         RetryCount += 1S
-                        If RetryCount >= 3 Then
+                        If RetryCount >= RETRY_MAX Then
                             DispMessage_Error_NoResponse()
                             Exit Do
                         End If
@@ -494,7 +494,7 @@ EndErrorHandle:
                     Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                         'タイムアウトの場合リトライ
                         RetryCount += 1S
-                        If RetryCount >= 3 Then
+                        If RetryCount >= RETRY_MAX Then
                             DispMessage_Error_NoResponse()
                             Exit Do
                         End If
@@ -516,12 +516,12 @@ EndErrorHandle:
                         ' Only code 0 updates the clock string. Otherwise the previous value stays
                         ' displayed.
                         If tc = 0 Then
-                            DeviceInfo.Clock = DateTime.ParseExact(tmp(1).Substring(0, 14), "yyyyMMddHHmmss", Nothing).ToString("yyyy/MM/dd HH:mm:ss")
+                            DeviceInfo.Clock = DateTime.ParseExact(tmp(1).Substring(0, 14), "yyyyMMddHHmmss", Nothing).ToString(CLOCK_DATETIME_FORMAT)
                         End If
                     Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                         'タイムアウトの場合リトライ
                         RetryCount += 1S
-                        If RetryCount >= 3 Then
+                        If RetryCount >= RETRY_MAX Then
                             DispMessage_Error_NoResponse()
                             Exit Do
                         End If
@@ -562,13 +562,13 @@ EndErrorHandle:
         If LogDataGetFlag = True Then
             'フラグが立っている=データ取得中場合
             Get_LogData_UserStop()
-            BtnGetLogData.Text = "取得開始"
+            BtnGetLogData.Text = LABEL_GET_LOGDATA_START
         Else
 
             'ログ取得開始処理
-            BtnGetLogData.Text = "取得中止"
+            BtnGetLogData.Text = LABEL_GET_LOGDATA_STOP
             Dim response As EnumCOMM_RESPONSE = Get_LogData_Start()    'ログデータ取得
-            BtnGetLogData.Text = "取得開始"
+            BtnGetLogData.Text = LABEL_GET_LOGDATA_START
             Select Case response
                 Case EnumCOMM_RESPONSE.COMM_RES_OK
                     '正常に取得終了した場合フォーム表示
@@ -635,8 +635,8 @@ EndErrorHandle:
         'エラーログ保存
         Dim swErrorLogFile As StreamWriter
         ' Appends in Shift-JIS, one line per failure: timestamp, comma, raw reply.
-        swErrorLogFile = My.Computer.FileSystem.OpenTextFileWriter("C:\VS_DSP\Data\ErrorLog.txt", True, System.Text.Encoding.GetEncoding("Shift-JIS"))
-        swErrorLogFile.WriteLine(Now.ToString("yyyy/MM/dd HH:mm:ss") & "," & rdt)
+        swErrorLogFile = My.Computer.FileSystem.OpenTextFileWriter(ERROR_LOG_FILE, True, System.Text.Encoding.GetEncoding("Shift-JIS"))
+        swErrorLogFile.WriteLine(Now.ToString(CLOCK_DATETIME_FORMAT) & "," & rdt)
         swErrorLogFile.Flush()
         swErrorLogFile.Close()
     End Sub
@@ -706,8 +706,8 @@ EndErrorHandle:
                 With .LogFileInfo(Index)
                     DgvLogFile.Rows.Add( _
                         Index, _
-                        .LogFileData.StartDateTime.ToString("yyyy/MM/dd HH:mm:ss"), _
-                        .LogFileData.EndDateTime.ToString("yyyy/MM/dd HH:mm:ss"), _
+                        .LogFileData.StartDateTime.ToString(LOGDATA_DATETIME_FORMAT), _
+                        .LogFileData.EndDateTime.ToString(LOGDATA_DATETIME_FORMAT), _
                         .LogFileData.LogDataCount)
                 End With
             Next Index
@@ -757,7 +757,7 @@ EndErrorHandle:
                                 '取得エラーメッセージ表示
                                 DispMessage_Error_GetLog()
                                 'ボタンの表示を戻す
-                                BtnGetLogData.Text = "取得開始"
+                                BtnGetLogData.Text = LABEL_GET_LOGDATA_START
                                 ' The device code 4 is returned cast to the enum. The caller
                                 ' handles only OK and ERROR_DATA, so no data window opens.
                                 response = CType(tc, EnumCOMM_RESPONSE)
@@ -771,18 +771,18 @@ EndErrorHandle:
                         ' Sends NAK and drains the reply before the next command.
                         Get_LogData_ErrorStop()
                         'ボタンの表示を戻す
-                        BtnGetLogData.Text = "取得開始"
+                        BtnGetLogData.Text = LABEL_GET_LOGDATA_START
                         GoTo EndProcess
                     Case EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT 'エラーメッセージ表示→取得停止
                         DispMessage_Error_CommIo()
                         Get_LogData_ErrorStop()
                         'ボタンの表示を戻す
-                        BtnGetLogData.Text = "取得開始"
+                        BtnGetLogData.Text = LABEL_GET_LOGDATA_START
                         GoTo EndProcess
                     Case Else
                         Get_LogData_ErrorStop()
                         'ボタンの表示を戻す
-                        BtnGetLogData.Text = "取得開始"
+                        BtnGetLogData.Text = LABEL_GET_LOGDATA_START
                         GoTo EndProcess
                 End Select
                 'データ処理中メッセージに変更
@@ -963,9 +963,9 @@ EndProcess:
 
     Private Sub BtnGetLogData_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnGetLogData.TextChanged
         Select Case BtnGetLogData.Text
-            Case "取得開始"
+            Case LABEL_GET_LOGDATA_START
                 BtnGetLogData.Image = My.Resources.imgStart
-            Case "取得中止"
+            Case LABEL_GET_LOGDATA_STOP
                 BtnGetLogData.Image = My.Resources.imgStop
             Case Else
         End Select

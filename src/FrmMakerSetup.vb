@@ -162,7 +162,7 @@ Public Class FrmMakerSetup
                     Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
                         'タイムアウトの場合リトライ
                         RetryCount += 1S
-                        If RetryCount >= 3 Then
+                        If RetryCount >= RETRY_MAX Then
                             DispMessage_Error_NoResponse()
                             Exit Do
                         End If

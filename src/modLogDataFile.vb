@@ -20,15 +20,15 @@ Module modLogDataFile
         'ファイルオープン
         streamWriter = My.Computer.FileSystem.OpenTextFileWriter(FileName, False, System.Text.Encoding.GetEncoding("Shift-JIS"))
         'ファイル名 記録
-        streamWriter.WriteLine("VS_DSP")
+        streamWriter.WriteLine(APP_NAME)
         ' The VS_DSP line above must stay first, because Get_LogData rejects any file whose first
         ' line differs.
-        streamWriter.WriteLine("保存ファイル名," & saveFileName)
-        streamWriter.WriteLine("測定場所," & LogFileInfo.MeasureLocation)
-        streamWriter.WriteLine("記録者," & LogFileInfo.Person)
+        streamWriter.WriteLine(TITLE_SAVE_FILE_NAME & "," & saveFileName)
+        streamWriter.WriteLine(TITLE_MEASURE_LOCATION & "," & LogFileInfo.MeasureLocation)
+        streamWriter.WriteLine(TITLE_PERSON & "," & LogFileInfo.Person)
 
         'コメント 記録
-        streamWriter.Write("備考")
+        streamWriter.Write(TITLE_COMMENT)
         Dim idx As Integer
         ' Each comment element becomes its own field; the loader turns every field after 備考 back
         ' into one element, so an element containing a comma comes back as two.
@@ -38,61 +38,61 @@ Module modLogDataFile
         streamWriter.Write(vbCrLf)
 
         'YDデータ収集情報 記録
-        streamWriter.WriteLine("記録開始日時," & LogFileInfo.LogFileData.StartDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
-        streamWriter.WriteLine("記録終了日時," & LogFileInfo.LogFileData.EndDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
-        streamWriter.WriteLine("記録間隔," & LogFileInfo.LogFileData.LogInterval.ToString)
-        streamWriter.WriteLine("データ数," & CStr(LogFileInfo.LogFileData.LogDataCount))
+        streamWriter.WriteLine(TITLE_START_DATETIME & "," & LogFileInfo.LogFileData.StartDateTime.ToString(LOGFILE_DATETIME_FORMAT))
+        streamWriter.WriteLine(TITLE_END_DATETIME & "," & LogFileInfo.LogFileData.EndDateTime.ToString(LOGFILE_DATETIME_FORMAT))
+        streamWriter.WriteLine(TITLE_LOG_INTERVAL & "," & LogFileInfo.LogFileData.LogInterval.ToString)
+        streamWriter.WriteLine(TITLE_LOG_DATA_COUNT & "," & CStr(LogFileInfo.LogFileData.LogDataCount))
 
         ' Manual mode keeps every schedule label but leaves the values empty. The loader skips
         ' empty 開始日時, 終了日時 and 終了時間, keeping the earlier values, and reads the empty 日付設定 as
         ' disabled and the empty end condition as 1.
         If LogFileInfo.LogFileData.LoggingTimerFlag = False Then
             '「手動ロギング」
-            streamWriter.WriteLine("ロギングモード,手動ロギング")
-            streamWriter.WriteLine("日付設定,")
-            streamWriter.WriteLine("開始日時,")
-            streamWriter.WriteLine("ロギング終了条件,")
-            streamWriter.WriteLine("終了日時,")
-            streamWriter.WriteLine("終了時間,")
+            streamWriter.WriteLine(TITLE_SET_LOG_MODE & ",手動ロギング")
+            streamWriter.WriteLine(TITLE_SET_DATE_ENABLE & ",")
+            streamWriter.WriteLine(TITLE_SET_START_DATETIME & ",")
+            streamWriter.WriteLine(TITLE_SET_LOG_END_SELECT & ",")
+            streamWriter.WriteLine(TITLE_SET_END_DATETIME & ",")
+            streamWriter.WriteLine(TITLE_SET_END_TIME & ",")
         Else
             '「タイマー自動ロギング」
-            streamWriter.WriteLine("ロギングモード,タイマー自動ロギング")
+            streamWriter.WriteLine(TITLE_SET_LOG_MODE & ",タイマー自動ロギング")
 
             If LogFileInfo.LogFileData.Logging_DateEnable = True Then
-                streamWriter.WriteLine("日付設定,有効")
+                streamWriter.WriteLine(TITLE_SET_DATE_ENABLE & ",有効")
             Else
-                streamWriter.WriteLine("日付設定,無効")
+                streamWriter.WriteLine(TITLE_SET_DATE_ENABLE & ",無効")
             End If
             ' Same pattern as the ParseExact calls in Get_LogData; change both together.
-            streamWriter.WriteLine("開始日時," & LogFileInfo.LogFileData.LoggingStartDateTime.ToString("yyyy/MM/dd HH:mm:ss"))
+            streamWriter.WriteLine(TITLE_SET_START_DATETIME & "," & LogFileInfo.LogFileData.LoggingStartDateTime.ToString(LOGDATA_DATETIME_FORMAT))
 
             ' Only 0 means end by date. Any other value is saved as end by time and loads back as
             ' 1.
             If LogFileInfo.LogFileData.LoggingEndSelect = 0 Then
-                streamWriter.WriteLine("ロギング終了条件,終了日時")
+                streamWriter.WriteLine(TITLE_SET_LOG_END_SELECT & ",終了日時")
             Else
-                streamWriter.WriteLine("ロギング終了条件,終了時間")
+                streamWriter.WriteLine(TITLE_SET_LOG_END_SELECT & ",終了時間")
             End If
-            streamWriter.WriteLine("終了日時," & LogFileInfo.LogFileData.LoggingEndDateTime.ToString("yyyy/MM/dd HH:mm:ss"))
+            streamWriter.WriteLine(TITLE_SET_END_DATETIME & "," & LogFileInfo.LogFileData.LoggingEndDateTime.ToString(LOGDATA_DATETIME_FORMAT))
             ' The 分 suffix is removed on load by keeping digits only, so "30分" gives 30.
-            streamWriter.WriteLine("終了時間," & LogFileInfo.LogFileData.LoggingTime.ToString & "分")
+            streamWriter.WriteLine(TITLE_SET_END_TIME & "," & LogFileInfo.LogFileData.LoggingTime.ToString & "分")
         End If
 
         ' Modes outside 0 to 2 write no LED row, and the loader then leaves LogLedMode as it was.
         Select Case LogFileInfo.LogFileData.LogLedMode
             Case 0
-                streamWriter.WriteLine("ロギング時LED,消灯")
+                streamWriter.WriteLine(TITLE_SET_LED & ",消灯")
             Case 1
-                streamWriter.WriteLine("ロギング時LED,点灯")
+                streamWriter.WriteLine(TITLE_SET_LED & ",点灯")
             Case 2
-                streamWriter.WriteLine("ロギング時LED,10秒自動消灯")
+                streamWriter.WriteLine(TITLE_SET_LED & ",10秒自動消灯")
         End Select
 
         '------------------------------------
         '               データ保存
         '------------------------------------
         '情報行フォーマット
-        streamWriter.WriteLine("No.,日時,風速[m/sec],温度[℃],湿度[%RH],停電")
+        streamWriter.WriteLine(TITLE_LOG_DATA_ITEM)
 
         Dim idx1 As Integer
         ' Row numbers start at 1 while LogData is zero-based.
@@ -101,10 +101,10 @@ Module modLogDataFile
             ' as data. Velocity keeps two decimals and temperature and humidity one, so 0.456 is
             ' saved as 0.46 and 23.47 as 23.5.
             streamWriter.WriteLine("{0},{1},{2},{3},{4},{5}",
-                                   idx1.ToString, LogData(idx1 - 1).MeasureDateTime.ToString("yyyy/MM/dd HH:mm:ss"),
-                                   LogData(idx1 - 1).Velo.ToString("0.00"),
-                                   LogData(idx1 - 1).Temp.ToString("0.0"),
-                                   LogData(idx1 - 1).Humi.ToString("0.0"),
+                                   idx1.ToString, LogData(idx1 - 1).MeasureDateTime.ToString(LOGDATA_DATETIME_FORMAT),
+                                   LogData(idx1 - 1).Velo.ToString(VELO_FORMAT),
+                                   LogData(idx1 - 1).Temp.ToString(TEMP_FORMAT),
+                                   LogData(idx1 - 1).Humi.ToString(HUMI_FORMAT),
                                    LogData(idx1 - 1).PowerFail.ToString)
         Next
 
@@ -136,7 +136,7 @@ Module modLogDataFile
             '「"」があればｶﾝﾏとして処理されてしまうため削除
             strData(0) = strData(0).Replace("""", "")
             ' The first line must be exactly VS_DSP once quotes are removed.
-            If strData(0) = "VS_DSP" Then
+            If strData(0) = APP_NAME Then
 
                 'データの行数分loopして各パラメータ設定
                 For RowIdx = 1 To UBound(strData)
@@ -149,17 +149,17 @@ Module modLogDataFile
                     ' Every labelled row except 備考 needs a second field; a bare label throws and
                     ' the whole load returns -1.
                     Select Case strRow(0)
-                        Case "保存ファイル名"
+                        Case TITLE_SAVE_FILE_NAME
                             Continue For
 
-                        Case "測定場所"
+                        Case TITLE_MEASURE_LOCATION
                             ' The whole rest of the row, so a comma in the text is kept.
                             LogFileInfo.MeasureLocation = strData(RowIdx).Substring(strRow(0).Length + 1)
 
-                        Case "記録者"
+                        Case TITLE_PERSON
                             LogFileInfo.Person = strData(RowIdx).Substring(strRow(0).Length + 1)
 
-                        Case "備考"
+                        Case TITLE_COMMENT
                             ' One element per field after the label, so "備考,a,b" gives Comment(0
                             ' To 1) and a bare 備考 gives an empty array.
                             ReDim LogFileInfo.Comment(strRow.Length - 2)
@@ -167,7 +167,7 @@ Module modLogDataFile
                                 LogFileInfo.Comment(CommaIdx - 1) = strRow(CommaIdx)
                             Next CommaIdx
 
-                        Case "記録開始日時"
+                        Case TITLE_START_DATETIME
                             LogFileInfo.LogFileData.StartDateTime = DateTime.Parse(strRow(1), cul,
                                                                                    System.Globalization.DateTimeStyles.AssumeLocal)
                             ' Graph start is the log start truncated to the hour, so 10:37:12
@@ -176,21 +176,21 @@ Module modLogDataFile
                                 New DateTime(LogFileInfo.LogFileData.StartDateTime.Year, LogFileInfo.LogFileData.StartDateTime.Month,
                                              LogFileInfo.LogFileData.StartDateTime.Day, LogFileInfo.LogFileData.StartDateTime.Hour, 0, 0)
 
-                        Case "記録終了日時"
+                        Case TITLE_END_DATETIME
                             LogFileInfo.LogFileData.EndDateTime = DateTime.Parse(strRow(1), cul,
                                                                                  System.Globalization.DateTimeStyles.AssumeLocal)
-                        Case "記録間隔"
+                        Case TITLE_LOG_INTERVAL
                             LogFileInfo.LogFileData.LogInterval = CInt(strRow(1))
                             Dim IntervalIndex As Integer = CInt(strRow(1))
 
-                        Case "データ数"
+                        Case TITLE_LOG_DATA_COUNT
                             ' LogDataCount sizes MeasureData. With 0 the array is empty and any
                             ' data row then throws, as does any data row beyond the count.
                             LogFileInfo.LogFileData.LogDataCount = CLng(strRow(1))
                             DataCount = 0
                             ReDim MeasureData(LogFileInfo.LogFileData.LogDataCount - 1)
 
-                        Case "ロギングモード"
+                        Case TITLE_SET_LOG_MODE
                             ' Any text other than 手動ロギング, including empty, selects timer mode.
                             If strRow(1) = "手動ロギング" Then
                                 LogFileInfo.LogFileData.LoggingTimerFlag = False
@@ -198,37 +198,37 @@ Module modLogDataFile
                                 LogFileInfo.LogFileData.LoggingTimerFlag = True
                             End If
 
-                        Case "日付設定"
+                        Case TITLE_SET_DATE_ENABLE
                             If strRow(1) = "有効" Then
                                 LogFileInfo.LogFileData.Logging_DateEnable = True
                             Else
                                 LogFileInfo.LogFileData.Logging_DateEnable = False
                             End If
 
-                        Case "開始日時"
+                        Case TITLE_SET_START_DATETIME
                             ' Empty values come from manual-mode files; the field keeps its
                             ' earlier value.
                             If strRow(1) = "" Then
                                 Continue For
                             Else
-                                LogFileInfo.LogFileData.LoggingStartDateTime = DateTime.ParseExact(strRow(1), "yyyy/MM/dd HH:mm:ss", Nothing)
+                                LogFileInfo.LogFileData.LoggingStartDateTime = DateTime.ParseExact(strRow(1), LOGDATA_DATETIME_FORMAT, Nothing)
                             End If
 
-                        Case "ロギング終了条件"
+                        Case TITLE_SET_LOG_END_SELECT
                             If strRow(1) = "終了日時" Then
                                 LogFileInfo.LogFileData.LoggingEndSelect = 0
                             Else
                                 LogFileInfo.LogFileData.LoggingEndSelect = 1
                             End If
 
-                        Case "終了日時"
+                        Case TITLE_SET_END_DATETIME
                             If strRow(1) = "" Then
                                 Continue For
                             Else
-                                LogFileInfo.LogFileData.LoggingEndDateTime = DateTime.ParseExact(strRow(1), "yyyy/MM/dd HH:mm:ss", Nothing)
+                                LogFileInfo.LogFileData.LoggingEndDateTime = DateTime.ParseExact(strRow(1), LOGDATA_DATETIME_FORMAT, Nothing)
                             End If
 
-                        Case "終了時間"
+                        Case TITLE_SET_END_TIME
                             If strRow(1) = "" Then
                                 Continue For
                             Else
@@ -237,7 +237,7 @@ Module modLogDataFile
                                 LogFileInfo.LogFileData.LoggingTime = CInt(System.Text.RegularExpressions.Regex.Replace(strRow(1), "[^0-9]", ""))
                             End If
 
-                        Case "ロギング時LED"
+                        Case TITLE_SET_LED
                             ' Unknown text leaves LogLedMode unchanged.
                             Select Case strRow(1)
                                 Case "消灯"

@@ -9,9 +9,9 @@ Module modRegistry
         Dim version As String
 
         ' Empty means no Version key exists yet, which is the first run for this user.
-        version = GetSetting("VS_DSP", "SYSTEM", "Version", "")
+        version = GetSetting(APP_NAME, "SYSTEM", "Version", "")
         ' 0.02 is the value Init_Registry writes; any other stored value triggers a refresh.
-        If version = "0.02" Then
+        If version = REGISTRY_VERSION Then
             'バージョンが同じ場合、何もしない
         ElseIf version = "" Then
             'レジストリ新規作成時
@@ -48,7 +48,7 @@ Module modRegistry
     Public Sub Init_Registry()
         ' Written before the values, so if a later step throws, the next start sees 0.02 and skips
         ' initialisation.
-        SaveSetting("VS_DSP", "SYSTEM", "Version", "0.02")
+        SaveSetting(APP_NAME, "SYSTEM", "Version", REGISTRY_VERSION)
 
         Call Reg_Init_OperatorInfo()        'オペレーター
         Call Reg_Init_SaveFolder()          '保存場所
@@ -82,14 +82,14 @@ Module modRegistry
         Dim OpeIdx As Int16, OpeReg As String, OpeName As String
 
         With OperatorInfo
-            .OperatorRegCount = CShort(GetSetting("VS_DSP", "SYSTEM", "OperatorRegCount", "0"))
+            .OperatorRegCount = CShort(GetSetting(APP_NAME, "SYSTEM", "OperatorRegCount", "0"))
             .OperatorNames = New Collection()
 
             ' Stops at the first empty OperatorN. With a count of 3 and Operator2 empty, only
             ' Operator1 is loaded, and a later save records a count of 1.
             For OpeIdx = 1 To .OperatorRegCount
                 OpeReg = "Operator" & OpeIdx.ToString
-                OpeName = CStr(GetSetting("VS_DSP", "SYSTEM", OpeReg, ""))
+                OpeName = CStr(GetSetting(APP_NAME, "SYSTEM", OpeReg, ""))
 
                 If OpeName = "" Then
                     Exit For
@@ -98,7 +98,7 @@ Module modRegistry
                 .OperatorNames.Add(OpeName)
             Next OpeIdx
 
-            .LastOperator = CStr(GetSetting("VS_DSP", "SYSTEM", "LastOperator", ""))
+            .LastOperator = CStr(GetSetting(APP_NAME, "SYSTEM", "LastOperator", ""))
         End With
     End Sub
 
@@ -112,11 +112,11 @@ Module modRegistry
 
             For OpeIdx = 1 To .OperatorNames.Count
                 OpeReg = "Operator" & OpeIdx.ToString
-                SaveSetting("VS_DSP", "SYSTEM", OpeReg, CStr(.OperatorNames(OpeIdx)))
+                SaveSetting(APP_NAME, "SYSTEM", OpeReg, CStr(.OperatorNames(OpeIdx)))
             Next OpeIdx
 
-            SaveSetting("VS_DSP", "SYSTEM", "OperatorRegCount", .OperatorRegCount.ToString)
-            SaveSetting("VS_DSP", "SYSTEM", "LastOperator", .LastOperator.ToString)
+            SaveSetting(APP_NAME, "SYSTEM", "OperatorRegCount", .OperatorRegCount.ToString)
+            SaveSetting(APP_NAME, "SYSTEM", "LastOperator", .LastOperator.ToString)
         End With
 
     End Sub
@@ -132,11 +132,11 @@ Module modRegistry
 
     Public Sub Reg_Load_DataSaveFolder()
         ' This default applies only when the key is absent.
-        DataSaveFolder = CStr(GetSetting("VS_DSP", "SYSTEM", "DataSaveFolder", "C:\VS_DSP\Data"))
+        DataSaveFolder = CStr(GetSetting(APP_NAME, "SYSTEM", "DataSaveFolder", DATA_SAVE_FOLDER))
     End Sub
 
     Public Sub Reg_Save_DataSaveFolder()
-        SaveSetting("VS_DSP", "SYSTEM", "DataSaveFolder", CStr(DataSaveFolder))
+        SaveSetting(APP_NAME, "SYSTEM", "DataSaveFolder", CStr(DataSaveFolder))
     End Sub
 
     'セットアップ
@@ -147,37 +147,37 @@ Module modRegistry
     End Sub
 
     Public Sub Reg_Load_Setup()
-        SetData.LogInterval = CInt(GetSetting("VS_DSP", "SYSTEM", "LogInterval", "1"))
+        SetData.LogInterval = CInt(GetSetting(APP_NAME, "SYSTEM", "LogInterval", "1"))
         ' CBool accepts the True/False text that Boolean.ToString writes.
-        SetData.LoggingTimerFlag = CBool(GetSetting("VS_DSP", "SYSTEM", "LoggingTimerFlag", "False"))
-        SetData.LoggingDateEnableFlag = CBool(GetSetting("VS_DSP", "SYSTEM", "LoggingDateEnable", "False"))
+        SetData.LoggingTimerFlag = CBool(GetSetting(APP_NAME, "SYSTEM", "LoggingTimerFlag", "False"))
+        SetData.LoggingDateEnableFlag = CBool(GetSetting(APP_NAME, "SYSTEM", "LoggingDateEnable", "False"))
 
-        Dim strDateTime As String = CStr(GetSetting("VS_DSP", "SYSTEM", "LoggingStartDateTime", "20240101000000"))
+        Dim strDateTime As String = CStr(GetSetting(APP_NAME, "SYSTEM", "LoggingStartDateTime", "20240101000000"))
         ' yyyyMMddHHmmss has no separators, so the culture's date separator does not affect
         ' parsing. A malformed stored value throws.
         SetData.LoggingStartTime = DateTime.ParseExact(strDateTime, "yyyyMMddHHmmss", Nothing)
 
-        strDateTime = CStr(GetSetting("VS_DSP", "SYSTEM", "LoggingEndDateTime", "20240101000000"))
+        strDateTime = CStr(GetSetting(APP_NAME, "SYSTEM", "LoggingEndDateTime", "20240101000000"))
         SetData.LoggingEndTime = DateTime.ParseExact(strDateTime, "yyyyMMddHHmmss", Nothing)
 
-        SetData.LoggingTime = CInt(GetSetting("VS_DSP", "SYSTEM", "LoggingTime", "1"))
-        SetData.LoggingEndSelect = CInt(GetSetting("VS_DSP", "SYSTEM", "LoggingEndSelect", "0"))
+        SetData.LoggingTime = CInt(GetSetting(APP_NAME, "SYSTEM", "LoggingTime", "1"))
+        SetData.LoggingEndSelect = CInt(GetSetting(APP_NAME, "SYSTEM", "LoggingEndSelect", "0"))
 
         'LED点灯時間設定
-        SetData.LedMode = CInt(GetSetting("VS_DSP", "SYSTEM", "LedMode", "1"))
+        SetData.LedMode = CInt(GetSetting(APP_NAME, "SYSTEM", "LedMode", "1"))
     End Sub
 
     Public Sub Reg_Save_Setup()
-        SaveSetting("VS_DSP", "SYSTEM", "LogInterval", SetData.LogInterval.ToString)
-        SaveSetting("VS_DSP", "SYSTEM", "LoggingTimerFlag", SetData.LoggingTimerFlag.ToString)
-        SaveSetting("VS_DSP", "SYSTEM", "LoggingDateEnable", SetData.LoggingDateEnableFlag.ToString)
+        SaveSetting(APP_NAME, "SYSTEM", "LogInterval", SetData.LogInterval.ToString)
+        SaveSetting(APP_NAME, "SYSTEM", "LoggingTimerFlag", SetData.LoggingTimerFlag.ToString)
+        SaveSetting(APP_NAME, "SYSTEM", "LoggingDateEnable", SetData.LoggingDateEnableFlag.ToString)
 
-        SaveSetting("VS_DSP", "SYSTEM", "LoggingStartDateTime", SetData.LoggingStartTime.ToString("yyyyMMddHHmmss"))
-        SaveSetting("VS_DSP", "SYSTEM", "LoggingEndDateTime", SetData.LoggingEndTime.ToString("yyyyMMddHHmmss"))
+        SaveSetting(APP_NAME, "SYSTEM", "LoggingStartDateTime", SetData.LoggingStartTime.ToString("yyyyMMddHHmmss"))
+        SaveSetting(APP_NAME, "SYSTEM", "LoggingEndDateTime", SetData.LoggingEndTime.ToString("yyyyMMddHHmmss"))
 
-        SaveSetting("VS_DSP", "SYSTEM", "LoggingTime", SetData.LoggingTime.ToString)
-        SaveSetting("VS_DSP", "SYSTEM", "LoggingEndSelect", SetData.LoggingEndSelect.ToString)
-        SaveSetting("VS_DSP", "SYSTEM", "LedMode", SetData.LedMode.ToString)
+        SaveSetting(APP_NAME, "SYSTEM", "LoggingTime", SetData.LoggingTime.ToString)
+        SaveSetting(APP_NAME, "SYSTEM", "LoggingEndSelect", SetData.LoggingEndSelect.ToString)
+        SaveSetting(APP_NAME, "SYSTEM", "LedMode", SetData.LedMode.ToString)
     End Sub
 
     '----------基準温度設定
@@ -192,9 +192,9 @@ Module modRegistry
 
         ' Indices 1 to 6 are stored and element 0 is not. The default is the current in-memory
         ' value, so a missing key leaves it unchanged.
-        For Std_Idx = 1 To 6
+        For Std_Idx = 1 To MAX_POINT_TEMP
             sField = "StdTemp" & Std_Idx.ToString
-            SetData.StdTemp(Std_Idx) = CSng(GetSetting("VS_DSP", "SYSTEM", sField, SetData.StdTemp(Std_Idx).ToString))
+            SetData.StdTemp(Std_Idx) = CSng(GetSetting(APP_NAME, "SYSTEM", sField, SetData.StdTemp(Std_Idx).ToString))
         Next Std_Idx
 
     End Sub
@@ -202,9 +202,9 @@ Module modRegistry
     Public Sub Reg_Save_StdTemp()
         Dim Std_Idx As Int16, sField As String
 
-        For Std_Idx = 1 To 6
+        For Std_Idx = 1 To MAX_POINT_TEMP
             sField = "StdTemp" & Std_Idx.ToString
-            SaveSetting("VS_DSP", "SYSTEM", sField, SetData.StdTemp(Std_Idx).ToString)
+            SaveSetting(APP_NAME, "SYSTEM", sField, SetData.StdTemp(Std_Idx).ToString)
         Next Std_Idx
 
     End Sub
@@ -222,7 +222,7 @@ Module modRegistry
         ' Temperature uses the plain key LineType while humidity uses Humi_LineType; renaming
         ' either orphans saved settings.
         sField = "LineType"
-        SetData.Temp_LineType = CInt(GetSetting("VS_DSP", "SYSTEM", sField, "0"))
+        SetData.Temp_LineType = CInt(GetSetting(APP_NAME, "SYSTEM", sField, "0"))
 
     End Sub
 
@@ -230,7 +230,7 @@ Module modRegistry
         Dim sField As String
 
         sField = "LineType"
-        SaveSetting("VS_DSP", "SYSTEM", sField, SetData.Temp_LineType.ToString)
+        SaveSetting(APP_NAME, "SYSTEM", sField, SetData.Temp_LineType.ToString)
 
     End Sub
 
@@ -246,7 +246,7 @@ Module modRegistry
 
         sField = "TempSampleTime"
         ' Defaults to 10 seconds.
-        SetData.Temp_SampleTime = CInt(GetSetting("VS_DSP", "SYSTEM", sField, "10"))
+        SetData.Temp_SampleTime = CInt(GetSetting(APP_NAME, "SYSTEM", sField, "10"))
 
     End Sub
 
@@ -254,7 +254,7 @@ Module modRegistry
         Dim sField As String
 
         sField = "TempSampleTime"
-        SaveSetting("VS_DSP", "SYSTEM", sField, SetData.Temp_SampleTime.ToString)
+        SaveSetting(APP_NAME, "SYSTEM", sField, SetData.Temp_SampleTime.ToString)
 
     End Sub
 
@@ -269,9 +269,9 @@ Module modRegistry
         Dim Std_Idx As Int16, sField As String
 
         ' Same 1 to 6 layout and default rule as StdTemp.
-        For Std_Idx = 1 To 6
+        For Std_Idx = 1 To MAX_POINT_HUMI
             sField = "StdHumi" & Std_Idx.ToString
-            SetData.StdHumi(Std_Idx) = CSng(GetSetting("VS_DSP", "SYSTEM", sField, SetData.StdHumi(Std_Idx).ToString))
+            SetData.StdHumi(Std_Idx) = CSng(GetSetting(APP_NAME, "SYSTEM", sField, SetData.StdHumi(Std_Idx).ToString))
         Next Std_Idx
 
     End Sub
@@ -279,9 +279,9 @@ Module modRegistry
     Public Sub Reg_Save_StdHumi()
         Dim Std_Idx As Int16, sField As String
 
-        For Std_Idx = 1 To 6
+        For Std_Idx = 1 To MAX_POINT_HUMI
             sField = "StdHumi" & Std_Idx.ToString
-            SaveSetting("VS_DSP", "SYSTEM", sField, SetData.StdHumi(Std_Idx).ToString)
+            SaveSetting(APP_NAME, "SYSTEM", sField, SetData.StdHumi(Std_Idx).ToString)
         Next Std_Idx
     End Sub
 
@@ -296,7 +296,7 @@ Module modRegistry
         Dim sField As String
 
         sField = "Humi_LineType"
-        SetData.Humi_LineType = CInt(GetSetting("VS_DSP", "SYSTEM", sField, "0"))
+        SetData.Humi_LineType = CInt(GetSetting(APP_NAME, "SYSTEM", sField, "0"))
 
     End Sub
 
@@ -304,7 +304,7 @@ Module modRegistry
         Dim sField As String
 
         sField = "Humi_LineType"
-        SaveSetting("VS_DSP", "SYSTEM", sField, SetData.Humi_LineType.ToString)
+        SaveSetting(APP_NAME, "SYSTEM", sField, SetData.Humi_LineType.ToString)
 
     End Sub
 
@@ -319,7 +319,7 @@ Module modRegistry
         Dim sField As String
 
         sField = "HumiSampleTime"
-        SetData.Humi_SampleTime = CInt(GetSetting("VS_DSP", "SYSTEM", sField, "10"))
+        SetData.Humi_SampleTime = CInt(GetSetting(APP_NAME, "SYSTEM", sField, "10"))
 
     End Sub
 
@@ -327,7 +327,7 @@ Module modRegistry
         Dim sField As String
 
         sField = "HumiSampleTime"
-        SaveSetting("VS_DSP", "SYSTEM", sField, SetData.Humi_SampleTime.ToString)
+        SaveSetting(APP_NAME, "SYSTEM", sField, SetData.Humi_SampleTime.ToString)
     End Sub
 
 End Module
