@@ -54,10 +54,10 @@ Public Class FrmFilemanage
         With LogFileInfo
             ' FileName is stored so Print_Start can name the print job after the file.
             .FileName = Path.GetFileName(FileList(LstDataFile.SelectedIndex))
-            LblStartDateTime.Text = (LogFileInfo.LogFileData.StartDateTime.ToString(LOGFILE_DATETIME_FORMAT))
-            LblEndDateTime.Text = (LogFileInfo.LogFileData.EndDateTime.ToString(LOGFILE_DATETIME_FORMAT))
-            LblMeasureLocation.Text = (LogFileInfo.MeasureLocation)
-            LblPerson.Text = (LogFileInfo.Person)
+            LblStartDateTime.Text = LogFileInfo.LogFileData.StartDateTime.ToString(LOGFILE_DATETIME_FORMAT)
+            LblEndDateTime.Text = LogFileInfo.LogFileData.EndDateTime.ToString(LOGFILE_DATETIME_FORMAT)
+            LblMeasureLocation.Text = LogFileInfo.MeasureLocation
+            LblPerson.Text = LogFileInfo.Person
             LblComment.Text = ""
             ' Each Comment entry becomes one line of the label.
             For i = 0 To .Comment.Length - 1

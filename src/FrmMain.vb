@@ -924,11 +924,11 @@ EndProcess:
 
         Dim pi As PropertyInfo = ty.GetProperty(name, Flags)
         If pi IsNot Nothing Then
-            Return pi.GetValue(CObj(Me), Nothing)
+            Return pi.GetValue(Me, Nothing)
         End If
         Dim fi As FieldInfo = ty.GetField(name, Flags)
         If fi IsNot Nothing Then
-            Return fi.GetValue(CObj(Me))
+            Return fi.GetValue(Me)
         End If
         Return Nothing
     End Function

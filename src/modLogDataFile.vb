@@ -144,7 +144,7 @@ Module modLogDataFile
                     strData(RowIdx) = strData(RowIdx).Replace("""", "")
 
                     '行をカンマ区切りで分割
-                    strRow = strData(RowIdx).Split(CChar(","))
+                    strRow = strData(RowIdx).Split(","c)
 
                     ' Every labelled row except 備考 needs a second field; a bare label throws and
                     ' the whole load returns -1.
@@ -181,7 +181,6 @@ Module modLogDataFile
                                                                                  System.Globalization.DateTimeStyles.AssumeLocal)
                         Case TITLE_LOG_INTERVAL
                             LogFileInfo.LogFileData.LogInterval = CInt(strRow(1))
-                            Dim IntervalIndex As Integer = CInt(strRow(1))
 
                         Case TITLE_LOG_DATA_COUNT
                             ' LogDataCount sizes MeasureData. With 0 the array is empty and any

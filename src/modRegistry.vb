@@ -89,7 +89,7 @@ Module modRegistry
             ' Operator1 is loaded, and a later save records a count of 1.
             For OpeIdx = 1 To .OperatorRegCount
                 OpeReg = "Operator" & OpeIdx.ToString
-                OpeName = CStr(GetSetting(APP_NAME, "SYSTEM", OpeReg, ""))
+                OpeName = GetSetting(APP_NAME, "SYSTEM", OpeReg, "")
 
                 If OpeName = "" Then
                     Exit For
@@ -98,7 +98,7 @@ Module modRegistry
                 .OperatorNames.Add(OpeName)
             Next OpeIdx
 
-            .LastOperator = CStr(GetSetting(APP_NAME, "SYSTEM", "LastOperator", ""))
+            .LastOperator = GetSetting(APP_NAME, "SYSTEM", "LastOperator", "")
         End With
     End Sub
 
@@ -132,11 +132,11 @@ Module modRegistry
 
     Public Sub Reg_Load_DataSaveFolder()
         ' This default applies only when the key is absent.
-        DataSaveFolder = CStr(GetSetting(APP_NAME, "SYSTEM", "DataSaveFolder", DATA_SAVE_FOLDER))
+        DataSaveFolder = GetSetting(APP_NAME, "SYSTEM", "DataSaveFolder", DATA_SAVE_FOLDER)
     End Sub
 
     Public Sub Reg_Save_DataSaveFolder()
-        SaveSetting(APP_NAME, "SYSTEM", "DataSaveFolder", CStr(DataSaveFolder))
+        SaveSetting(APP_NAME, "SYSTEM", "DataSaveFolder", DataSaveFolder)
     End Sub
 
     'セットアップ
@@ -152,12 +152,12 @@ Module modRegistry
         SetData.LoggingTimerFlag = CBool(GetSetting(APP_NAME, "SYSTEM", "LoggingTimerFlag", "False"))
         SetData.LoggingDateEnableFlag = CBool(GetSetting(APP_NAME, "SYSTEM", "LoggingDateEnable", "False"))
 
-        Dim strDateTime As String = CStr(GetSetting(APP_NAME, "SYSTEM", "LoggingStartDateTime", "20240101000000"))
+        Dim strDateTime As String = GetSetting(APP_NAME, "SYSTEM", "LoggingStartDateTime", "20240101000000")
         ' yyyyMMddHHmmss has no separators, so the culture's date separator does not affect
         ' parsing. A malformed stored value throws.
         SetData.LoggingStartTime = DateTime.ParseExact(strDateTime, "yyyyMMddHHmmss", Nothing)
 
-        strDateTime = CStr(GetSetting(APP_NAME, "SYSTEM", "LoggingEndDateTime", "20240101000000"))
+        strDateTime = GetSetting(APP_NAME, "SYSTEM", "LoggingEndDateTime", "20240101000000")
         SetData.LoggingEndTime = DateTime.ParseExact(strDateTime, "yyyyMMddHHmmss", Nothing)
 
         SetData.LoggingTime = CInt(GetSetting(APP_NAME, "SYSTEM", "LoggingTime", "1"))
